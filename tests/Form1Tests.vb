@@ -1,0 +1,171 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Drives Form1 as a user does: the form shown, boxes set, buttons clicked, dialogs answered.
+Public Class Form1Tests
+    Implements IDisposable
+
+    Private ReadOnly form As New Form1()
+    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+
+    Public Sub New()
+        form.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        form.Close()
+        Directory.Delete(folder, True)
+    End Sub
+
+    ' Answers the next dialog or message box the form opens (Mono's dialogs are forms of this process).
+    Private Sub Answer(reply As Action(Of Form))
+        Dim timer As New Timer() With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot form AndAlso f.Visible)
+                                   If dialog Is Nothing Then Return
+                                   timer.Dispose()
+                                   reply(dialog)
+                               End Sub
+        timer.Start()
+    End Sub
+
+    Private Shared Sub Click(dialog As Form, text As String)
+        dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = text).PerformClick()
+    End Sub
+
+    Private Function Message(action As Action) As String
+        Dim text As String = Nothing
+        Answer(Sub(box)
+                   text = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
+                   Click(box, "OK")
+               End Sub)
+        action()
+        Return text
+    End Function
+
+    ' A key pressed on a focused control.
+    Private Shared Sub Press(control As Control, key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {New KeyEventArgs(key)})
+    End Sub
+
+    ' Choose folder, then the test's folder picked in the dialog's tree (Desktop > My Computer > /).
+    Private Sub ChooseFolder()
+        Answer(Sub(dialog)
+                   Dim tree = dialog.Controls.OfType(Of TreeView)().First()
+                   Dim node = tree.Nodes(0).Nodes(1)
+                   node.Expand()
+                   node = node.Nodes(0)
+                   For Each part In folder.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
+                       node.Expand()
+                       node = node.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = part)
+                   Next
+                   tree.SelectedNode = node
+                   Click(dialog, "OK")
+               End Sub)
+        form.btnChooseFolder.PerformClick()
+    End Sub
+
+    ' A small image with a large pixel size, so that rings show.
+    Private Sub Generate(width As Integer, height As Integer)
+        form.txtImageSizeX.Text = width
+        form.txtImageSizeY.Text = height
+        form.txtPatternCenterX.Text = width \ 2
+        form.txtPatternCenterY.Text = height \ 2
+        form.txtPixelSize.Text = "5000"
+        form.btnGenerate.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub StartKeepsTheWindowOpen()
+        Using program = Process.Start("mono", """" & GetType(Form1).Assembly.Location & """")
+            Assert.False(program.WaitForExit(5000))
+            program.Kill()
+        End Using
+    End Sub
+
+    ' The formulas of btnGenerate_Click at the defaults (630 nm, 1000 um) and pixel size 5000 nm,
+    ' power 0.5, centre 20/15.
+    Private Shared Function Expected(x As Integer, y As Integer, linear As Boolean, binary As Boolean, phase As Boolean, inverted As Boolean) As Integer
+        Dim k As Double = 3.1415 / (2 * 1000000L * 630 + (630 ^ 2) / 2)
+        Dim d As Double = If(linear, 5000.0 * (x - 20), ((5000.0 * (x - 20)) ^ 2 + (5000.0 * (y - 15)) ^ 2) ^ 0.5)
+        Dim sign As Integer = If(inverted, -1, 1)
+        Dim v As Double = 0.5 + sign * 0.5 * Math.Cos(k * d ^ 2)
+        If phase Then
+            Dim p As Double = k * d ^ 2 / (2 * 3.1415)
+            v = If(inverted, 1, 0) + sign * (p - Math.Floor(p)) ^ 0.5
+        End If
+        If binary Then v = If(v > 0.5, 1, 0)
+        Return CShort(255 * v)
+    End Function
+
+    <Theory>
+    <InlineData(False, False, False, False)>
+    <InlineData(True, False, False, False)>
+    <InlineData(False, True, False, False)>
+    <InlineData(False, False, True, True)>
+    Public Sub GenerateDrawsTheZonePlate(linear As Boolean, binary As Boolean, phase As Boolean, inverted As Boolean)
+        If linear Then form.radTypeLinear.PerformClick()
+        If binary Then form.radOutputBinary.PerformClick()
+        form.chkFresnel.Checked = phase
+        form.chkInverted.Checked = inverted
+        form.trkPower.Value = 5
+        Generate(40, 30)
+
+        Dim image As Bitmap = form.picResult.Image
+        Assert.Equal(New Size(40, 30), image.Size)
+        For x = 0 To 39
+            For y = 0 To 29
+                Assert.Equal(Expected(x, y, linear, binary, phase, inverted), image.GetPixel(x, y).R)
+            Next
+        Next
+        Assert.True(form.ProgressBar1.Value > 90 AndAlso form.btnSave.Enabled AndAlso form.btnWriteFiles.Enabled)
+    End Sub
+
+    <Theory>
+    <InlineData(0, "zone.png", "Png")>
+    <InlineData(1, "zone.bmp", "Bmp")>
+    <InlineData(2, "zone.jpg", "Jpeg")>
+    Public Sub SaveWritesTheChosenType(type As Integer, name As String, format As String)
+        Generate(40, 30)
+        Answer(Sub(dialog)
+                   Dim boxes = dialog.Controls.OfType(Of ComboBox)()
+                   boxes.First(Function(b) b.Text = "Png Image").SelectedIndex = type
+                   boxes.First(Function(b) b.Text = "Untitled").Text = Path.Combine(folder, name)
+                   Click(dialog, "Save")
+               End Sub)
+        form.btnSave.PerformClick()
+
+        Dim image As Bitmap = form.picResult.Image
+        Using saved As New Bitmap(Path.Combine(folder, name))
+            Assert.Equal(CType(GetType(Imaging.ImageFormat).GetProperty(format).GetValue(Nothing), Imaging.ImageFormat).Guid, saved.RawFormat.Guid)
+            For x = 0 To 39
+                For y = 0 To 29
+                    If format <> "Jpeg" Then Assert.Equal(image.GetPixel(x, y).R, saved.GetPixel(x, y).R)
+                Next
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ControlsFollowEachOther()
+        form.chkFresnel.Checked = True
+        Assert.True(form.trkPower.Enabled)
+        Press(form.trkPower, Keys.Left)
+        Assert.Equal("Power:" & CStr(0.9), form.lblPower.Text)
+
+        form.radOutputBinary.PerformClick()
+        Assert.True(form.trkBinaryThreshold.Enabled)
+        Assert.False(form.chkFresnel.Enabled Or form.chkFresnel.Checked Or form.trkPower.Enabled Or form.lblPower.Enabled)
+        Press(form.trkBinaryThreshold, Keys.Right)
+        Assert.Equal("60", form.lblPerc.Text)
+
+        form.radOuptutGrayScales.PerformClick()
+        Assert.False(form.trkBinaryThreshold.Enabled)
+        Assert.Equal(5, form.trkBinaryThreshold.Value)
+        Assert.True(form.chkFresnel.Enabled And form.trkPower.Enabled And form.lblPower.Enabled)
+
+        form.chkIntensityCorrection.Checked = True
+        Assert.True(form.txtIntensitySphere.Enabled And form.txtIntensityRange.Enabled)
+        form.chkIntensityCorrection.Checked = False
+        Assert.False(form.txtIntensitySphere.Enabled Or form.txtIntensityRange.Enabled)
+    End Sub
+End Class
