@@ -246,9 +246,9 @@ Public Class Form1
                             ' The name is two six-digit zero-padded offsets, each followed by
                             ' "000", then "_100.png". For example, j = 2 with split 1080 gives
                             ' "002160000_".
-                            Dim sTempString As String = FillOutWithZeros(CType((j * iSplitSizeY), String), 6) + "000_" + FillOutWithZeros(CType((i * iSplitSizeX), String), 6) + "000_" + "100" + ".png"
+                            Dim sTempString As String = FillOutWithZeros(CType((j * iSplitSizeX), String), 6) + "000_" + FillOutWithZeros(CType((i * iSplitSizeY), String), 6) + "000_" + "100" + ".png"
 
-                            oImageToGenerate.Save(sStoreFolder + "\" + sTempString, System.Drawing.Imaging.ImageFormat.Png)
+                            oImageToGenerate.Save(IO.Path.Combine(sStoreFolder, sTempString), System.Drawing.Imaging.ImageFormat.Png)
 
 
                             oSourceRect.X = oSourceRect.X + iSplitSizeX

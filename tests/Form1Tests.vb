@@ -168,4 +168,60 @@ Public Class Form1Tests
         form.chkIntensityCorrection.Checked = False
         Assert.False(form.txtIntensitySphere.Enabled Or form.txtIntensityRange.Enabled)
     End Sub
+
+    <Fact>
+    Public Sub WriteFilesChopsIntoNamedTiles()
+        Generate(100, 80)
+        form.txtSplitSizeX.Text = "50"
+        form.txtSplitSizeY.Text = "40"
+        ChooseFolder()
+        Assert.Equal("Created 4 files", Message(AddressOf form.btnWriteFiles.PerformClick))
+
+        Dim image As Bitmap = form.picResult.Image
+        Assert.Equal(4, Directory.GetFiles(folder).Length)
+        For Each offset In {New Point(0, 0), New Point(50, 0), New Point(0, 40), New Point(50, 40)}
+            Using tile As New Bitmap(Path.Combine(folder, $"{offset.X:000000}000_{offset.Y:000000}000_100.png"))
+                For x = 0 To 49
+                    For y = 0 To 39
+                        Assert.Equal(image.GetPixel(offset.X + x, offset.Y + y), tile.GetPixel(x, y))
+                    Next
+                Next
+            End Using
+        Next
+    End Sub
+
+    ' The gain of btnWrite_Click, 1 - R·S / (255·(S + d²)), with d in tile pixels from the tile centre.
+    <Fact>
+    Public Sub WriteFilesCorrectsTheCentralIntensity()
+        Generate(100, 80)
+        form.txtSplitSizeX.Text = "100"
+        form.txtSplitSizeY.Text = "80"
+        form.chkIntensityCorrection.Checked = True
+        form.txtIntensitySphere.Text = "1000"
+        ChooseFolder()
+        Message(AddressOf form.btnWriteFiles.PerformClick)
+
+        Dim image As Bitmap = form.picResult.Image
+        Using tile As New Bitmap(Path.Combine(folder, "000000000_000000000_100.png"))
+            For x = 0 To 99
+                For y = 0 To 79
+                    Dim d As Double = ((x - 50) ^ 2 + (y - 40) ^ 2) ^ 0.5
+                    Dim value As Integer = 255 * (image.GetPixel(x, y).GetBrightness() * (1 - 100 * 1000 / (255 * (1000 + d ^ 2))))
+                    Assert.Equal(value, tile.GetPixel(x, y).R)
+                Next
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WriteFilesRefusesWithoutFolderOrWithNegativeCorrection()
+        Generate(40, 30)
+        Assert.StartsWith("A folder fo saving files is not selected", Message(AddressOf form.btnWriteFiles.PerformClick))
+
+        ChooseFolder()
+        form.chkIntensityCorrection.Checked = True
+        form.txtIntensityRange.Text = "-1"
+        Assert.Equal("Intensity range and sphere cannot be negative in this software version", Message(AddressOf form.btnWriteFiles.PerformClick))
+        Assert.Empty(Directory.GetFiles(folder))
+    End Sub
 End Class
