@@ -1,7 +1,7 @@
 Public Class Form1
 
     Dim dGratingConstant As Double
-    Dim Pi As Double = 3.1415
+    Dim Pi As Double = Math.PI
     Dim sStoreFolder As String
     Dim theBMP As Bitmap
     Private cPlateType As Char
@@ -140,6 +140,7 @@ Public Class Form1
 
 
         picResult.Image = oTempbitmap
+        If theBMP IsNot Nothing Then theBMP.Dispose()
         theBMP = oTempbitmap
         btnSave.Enabled = True
         btnWriteFiles.Enabled = True
@@ -148,7 +149,7 @@ Public Class Form1
 
 
     Private Sub btnBrowse_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        Dim tmbRead As Bitmap = New Bitmap(picResult.Width, picResult.Height)
+        Dim tmbRead As Bitmap
         tmbRead = CType(picResult.Image, Drawing.Bitmap)
 
 
@@ -191,10 +192,10 @@ Public Class Form1
 
 
                 Using g As Graphics = Graphics.FromImage(oImageToGenerate)
-                    ' This counts rows from the height. The Double quotient is rounded to Integer,
-                    ' so 1080/1000 gives 1 tile while 1500/1000 gives 2.
-                    Dim iNumberOfImagesNeededX As Integer = (theBMP.Height / iSplitSizeY)
-                    Dim iNumberOfImagesNeededY As Integer = (theBMP.Width / iSplitSizeX)
+                    ' This counts rows from the height. The quotient is rounded up, so 1080/1000
+                    ' gives 2 tiles, the last one partial.
+                    Dim iNumberOfImagesNeededX As Integer = Math.Ceiling(theBMP.Height / iSplitSizeY)
+                    Dim iNumberOfImagesNeededY As Integer = Math.Ceiling(theBMP.Width / iSplitSizeX)
                     Dim i As Integer
                     Dim j As Integer
                     Dim oSourceRect As Rectangle = New Rectangle(0, 0, iSplitSizeX, iSplitSizeY)
@@ -207,8 +208,10 @@ Public Class Form1
                         oSourceRect.X = 0
 
                         For j = 0 To iNumberOfImagesNeededY - 1
-                            ' The same tile bitmap is reused for every tile. The correction below
+                            ' The same tile bitmap is reused for every tile, so it is cleared first;
+                            ' a partial tile stays empty beyond the image. The correction below
                             ' must run after this draw and before the save.
+                            g.Clear(Color.Transparent)
                             g.DrawImage(theBMP, oDestRect, oSourceRect, GraphicsUnit.Pixel)
 
 
@@ -267,6 +270,7 @@ Public Class Form1
 
             End If
         End If
+        oImageToGenerate.Dispose()
 
     End Sub
 

@@ -85,12 +85,12 @@ Public Class Form1Tests
     ' The formulas of btnGenerate_Click at the defaults (630 nm, 1000 um) and pixel size 5000 nm,
     ' power 0.5, centre 20/15.
     Private Shared Function Expected(x As Integer, y As Integer, linear As Boolean, binary As Boolean, phase As Boolean, inverted As Boolean) As Integer
-        Dim k As Double = 3.1415 / (2 * 1000000L * 630 + (630 ^ 2) / 2)
+        Dim k As Double = Math.PI / (2 * 1000000L * 630 + (630 ^ 2) / 2)
         Dim d As Double = If(linear, 5000.0 * (x - 20), ((5000.0 * (x - 20)) ^ 2 + (5000.0 * (y - 15)) ^ 2) ^ 0.5)
         Dim sign As Integer = If(inverted, -1, 1)
         Dim v As Double = 0.5 + sign * 0.5 * Math.Cos(k * d ^ 2)
         If phase Then
-            Dim p As Double = k * d ^ 2 / (2 * 3.1415)
+            Dim p As Double = k * d ^ 2 / (2 * Math.PI)
             v = If(inverted, 1, 0) + sign * (p - Math.Floor(p)) ^ 0.5
         End If
         If binary Then v = If(v > 0.5, 1, 0)
@@ -169,24 +169,30 @@ Public Class Form1Tests
         Assert.False(form.txtIntensitySphere.Enabled Or form.txtIntensityRange.Enabled)
     End Sub
 
-    <Fact>
-    Public Sub WriteFilesChopsIntoNamedTiles()
+    ' 100 x 80 chopped 50 x 40 fits exactly; chopped 40 x 30, the last column and row of tiles
+    ' are partial, and what lies beyond the image stays empty.
+    <Theory>
+    <InlineData(50, 40, 4)>
+    <InlineData(40, 30, 9)>
+    Public Sub WriteFilesChopsIntoNamedTiles(width As Integer, height As Integer, count As Integer)
         Generate(100, 80)
-        form.txtSplitSizeX.Text = "50"
-        form.txtSplitSizeY.Text = "40"
+        form.txtSplitSizeX.Text = width
+        form.txtSplitSizeY.Text = height
         ChooseFolder()
-        Assert.Equal("Created 4 files", Message(AddressOf form.btnWriteFiles.PerformClick))
+        Assert.Equal($"Created {count} files", Message(AddressOf form.btnWriteFiles.PerformClick))
 
         Dim image As Bitmap = form.picResult.Image
-        Assert.Equal(4, Directory.GetFiles(folder).Length)
-        For Each offset In {New Point(0, 0), New Point(50, 0), New Point(0, 40), New Point(50, 40)}
-            Using tile As New Bitmap(Path.Combine(folder, $"{offset.X:000000}000_{offset.Y:000000}000_100.png"))
-                For x = 0 To 49
-                    For y = 0 To 39
-                        Assert.Equal(image.GetPixel(offset.X + x, offset.Y + y), tile.GetPixel(x, y))
+        Assert.Equal(count, Directory.GetFiles(folder).Length)
+        For offsetX = 0 To 99 Step width
+            For offsetY = 0 To 79 Step height
+                Using tile As New Bitmap(Path.Combine(folder, $"{offsetX:000000}000_{offsetY:000000}000_100.png"))
+                    For x = 0 To width - 1
+                        For y = 0 To height - 1
+                            Assert.Equal(If(offsetX + x < 100 AndAlso offsetY + y < 80, image.GetPixel(offsetX + x, offsetY + y), Color.FromArgb(0)), tile.GetPixel(x, y))
+                        Next
                     Next
-                Next
-            End Using
+                End Using
+            Next
         Next
     End Sub
 
