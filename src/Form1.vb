@@ -71,13 +71,13 @@ Public Class Form1
 
         Dim sTempTauValue As Short
 
-        If CType(cPlateType, String) = "S" Then
+        If cPlateType = "S" Then
             For iTempX = 0 To iImageSizeX - 1
                 For iTempY = 0 To iImageSizeY - 1
 
-                    ' The pixel size times the offset is an Integer product formed before the
-                    ' cast. It must stay within Integer range.
-                    dDistance = (CType(iPixelSize * (iTempX - iPatternCenterX), Double) ^ 2 + CType(iPixelSize * (iTempY - iPatternCenterY), Double) ^ 2) ^ 0.5
+                    ' The pixel size times the offset is an Integer product formed before it is
+                    ' squared. It must stay within Integer range.
+                    dDistance = ((iPixelSize * (iTempX - iPatternCenterX)) ^ 2 + (iPixelSize * (iTempY - iPatternCenterY)) ^ 2) ^ 0.5
 
                     If chkFresnel.Checked Then
                         Dim dTemp As Double = dGratingConstant * dDistance ^ 2 / (2 * Pi)
@@ -85,7 +85,7 @@ Public Class Form1
                         ' The fractional phase lies in [0,1) and is raised to trkPower/10 (0.1 to
                         ' 2.0). With inversion the result is 1 - frac^p, because ^ binds tighter
                         ' than *.
-                        dTempValueDouble = (iOffset + iInverted * (dTemp - Int(dTemp)) ^ CType(trkPower.Value / 10, Decimal))
+                        dTempValueDouble = (iOffset + iInverted * (dTemp - Int(dTemp)) ^ (trkPower.Value / 10))
                     Else
                         dTempValueDouble = 0.5 + iInverted * 0.5 * Math.Cos(dGratingConstant * dDistance ^ 2)
                     End If
@@ -104,19 +104,17 @@ Public Class Form1
                 ProgressBar1.Value = 100 * iTempX / iImageSizeX
             Next iTempX
 
-        ElseIf CType(cPlateType, String) = "L" Then
-            iTempX = 0
-            iTempY = 0
+        ElseIf cPlateType = "L" Then
             For iTempX = 0 To iImageSizeX - 1
 
 
                 ' The linear pattern depends only on X. Each column is computed once and filled
                 ' downward.
-                dDistance = CType(iPixelSize * (iTempX - iPatternCenterX), Double)
+                dDistance = iPixelSize * (iTempX - iPatternCenterX)
 
                 If chkFresnel.Checked = True Then
                     Dim dTemp As Double = dGratingConstant * dDistance ^ 2 / (2 * Pi)
-                    dTempValueDouble = (iOffset + iInverted * (dTemp - Int(dTemp)) ^ CType(trkPower.Value / 10, Decimal))
+                    dTempValueDouble = (iOffset + iInverted * (dTemp - Int(dTemp)) ^ (trkPower.Value / 10))
                 Else
                     dTempValueDouble = 0.5 + 0.5 * iInverted * Math.Cos(dGratingConstant * dDistance ^ 2)
                 End If
@@ -249,7 +247,7 @@ Public Class Form1
                             ' The name is two six-digit zero-padded offsets, each followed by
                             ' "000", then "_100.png". For example, j = 2 with split 1080 gives
                             ' "002160000_".
-                            Dim sTempString As String = FillOutWithZeros(CType((j * iSplitSizeX), String), 6) + "000_" + FillOutWithZeros(CType((i * iSplitSizeY), String), 6) + "000_" + "100" + ".png"
+                            Dim sTempString As String = FillOutWithZeros(j * iSplitSizeX, 6) + "000_" + FillOutWithZeros(i * iSplitSizeY, 6) + "000_" + "100" + ".png"
 
                             oImageToGenerate.Save(IO.Path.Combine(sStoreFolder, sTempString), System.Drawing.Imaging.ImageFormat.Png)
 
@@ -286,7 +284,7 @@ Public Class Form1
     ''' with length 6 gives "002160".
     ''' </summary>
     Private Function FillOutWithZeros(theValue As String, thelength As Integer) As String
-        Dim iLenght As Integer = Len(theValue.ToString)
+        Dim iLenght As Integer = Len(theValue)
 
         Dim i As Integer
 
@@ -301,7 +299,7 @@ Public Class Form1
 
     Private Sub trkBinaryThreshold_Scroll(sender As Object, e As EventArgs) Handles trkBinaryThreshold.Scroll
 
-        lblPerc.Text = CType(10 * trkBinaryThreshold.Value, String)
+        lblPerc.Text = 10 * trkBinaryThreshold.Value
 
     End Sub
 
@@ -350,7 +348,7 @@ Public Class Form1
 
     Private Sub trkPower_Scroll(sender As Object, e As EventArgs) Handles trkPower.Scroll
         ' The TrackBar runs 1 to 20, so the exponent shown runs 0.1 to 2.0.
-        lblPower.Text = "Power:" & CType(trkPower.Value / 10, String)
+        lblPower.Text = "Power:" & trkPower.Value / 10
 
     End Sub
 End Class
