@@ -146,7 +146,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub btnBrowse_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Dim tmbRead As Bitmap
         tmbRead = CType(picResult.Image, Drawing.Bitmap)
 
@@ -190,22 +190,22 @@ Public Class Form1
 
 
                 Using g As Graphics = Graphics.FromImage(oImageToGenerate)
-                    ' This counts rows from the height. The quotient is rounded up, so 1080/1000
-                    ' gives 2 tiles, the last one partial.
-                    Dim iNumberOfImagesNeededX As Integer = Math.Ceiling(theBMP.Height / iSplitSizeY)
-                    Dim iNumberOfImagesNeededY As Integer = Math.Ceiling(theBMP.Width / iSplitSizeX)
+                    ' The quotients are rounded up, so 1080/1000 gives 2 tiles, the last one
+                    ' partial.
+                    Dim iNumberOfImagesNeededY As Integer = Math.Ceiling(theBMP.Height / iSplitSizeY)
+                    Dim iNumberOfImagesNeededX As Integer = Math.Ceiling(theBMP.Width / iSplitSizeX)
                     Dim i As Integer
                     Dim j As Integer
                     Dim oSourceRect As Rectangle = New Rectangle(0, 0, iSplitSizeX, iSplitSizeY)
 
-                    For i = 0 To iNumberOfImagesNeededX - 1
+                    For i = 0 To iNumberOfImagesNeededY - 1
 
 
                         ' The column offset restarts for each row, while Y advances at the end of
                         ' the row.
                         oSourceRect.X = 0
 
-                        For j = 0 To iNumberOfImagesNeededY - 1
+                        For j = 0 To iNumberOfImagesNeededX - 1
                             ' The same tile bitmap is reused for every tile, so it is cleared first;
                             ' a partial tile stays empty beyond the image. The correction below
                             ' must run after this draw and before the save.
